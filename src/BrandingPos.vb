@@ -27,7 +27,7 @@ Public Class BrandingPos
 
             writescrpt()
             ' The marker is written before the script starts; restore only checks that it exists.
-            write()
+            writemarker()
 
             ' The script is started without waiting, so the replacement may still be running when
             ' this method returns.
@@ -63,7 +63,7 @@ Public Class BrandingPos
 
     End Sub
 
-    Private Sub write()
+    Private Sub writemarker()
 
         Dim strWrite As StringBuilder = New StringBuilder
 
@@ -104,7 +104,7 @@ Public Class BrandingPos
         Try
             My.Computer.FileSystem.WriteAllBytes("authui.dll", My.Resources.authui_branding_left, False)
             writescrpt()
-            write()
+            writemarker()
 
             Process.Start("Script.bat")
 
@@ -121,7 +121,7 @@ Public Class BrandingPos
         Try
             My.Computer.FileSystem.WriteAllBytes("authui.dll", My.Resources.authui_branding_right, False)
             writescrpt()
-            write()
+            writemarker()
 
             Process.Start("Script.bat")
 
